@@ -377,15 +377,14 @@ Public Class Form1
                     End If
 
                     Dim iTotalFiles As Integer = 1 'will increment if a file, with the same name, exists
-                    ' Mid is 1-based and LastIndexOf is 0-based, so +2 skips the backslash. For
-                    ' "C:\in\clip.avi" the slash is at 5 and the dot at 10, giving Mid(s, 7, 4) =
-                    ' "clip". The output always gets .mp4 whatever the source extension.
-                    strEndDestinationFile = txtMergedLocation.Text.TrimEnd("\") & "\" & Mid(strFiles(iCount), strFiles(iCount).LastIndexOf("\") + 2, strFiles(iCount).LastIndexOf(".") - strFiles(iCount).LastIndexOf("\") - 1) & ".mp4"
+                    ' The output takes the source's name without its extension, and always gets .mp4
+                    ' whatever the source extension.
+                    strEndDestinationFile = txtMergedLocation.Text.TrimEnd("\") & "\" & Path.GetFileNameWithoutExtension(strFiles(iCount)) & ".mp4"
                     ' An existing name gets " (2)", " (3)" and so on until a free name is found,
                     ' so earlier outputs are never overwritten.
                     Do While File.Exists(strEndDestinationFile)
                         iTotalFiles += 1
-                        strEndDestinationFile = txtMergedLocation.Text.TrimEnd("\") & "\" & Mid(strFiles(iCount), strFiles(iCount).LastIndexOf("\") + 2, strFiles(iCount).LastIndexOf(".") - strFiles(iCount).LastIndexOf("\") - 1) & " (" & CStr(iTotalFiles) & ").mp4"
+                        strEndDestinationFile = txtMergedLocation.Text.TrimEnd("\") & "\" & Path.GetFileNameWithoutExtension(strFiles(iCount)) & " (" & CStr(iTotalFiles) & ").mp4"
                     Loop
 
                     File.Move(strConCatenated, strEndDestinationFile)
@@ -411,7 +410,7 @@ Public Class Form1
         ' Both inputs are remuxed to MPEG-TS with stream copy so the concat: protocol can join
         ' them byte for byte. Nothing is re-encoded, so the two clips must share codec, resolution
         ' and audio format or the join will not play cleanly.
-        Dim strArguments As String = "-i " & Chr(34) & strVideo1 & Chr(34) & " -c copy -bsf:v h264_mp4toannexb -f mpegts -y " & Chr(34) & strProgramDataFolder & "\Videos\temp1.ts"
+        Dim strArguments As String = "-i " & Chr(34) & strVideo1 & Chr(34) & " -c copy -bsf:v h264_mp4toannexb -f mpegts -y " & Chr(34) & strProgramDataFolder & "\Videos\temp1.ts" & Chr(34)
         Dim p1 As Process
         p1 = New Process()
         p1.StartInfo.FileName = "cmd.exe"
@@ -429,7 +428,7 @@ Public Class Form1
         p1.WaitForExit()
         p1.Close()
 
-        strArguments = "-i " & Chr(34) & strVideo2 & Chr(34) & " -c copy -bsf:v h264_mp4toannexb -f mpegts -y " & Chr(34) & strProgramDataFolder & "\Videos\temp2.ts"
+        strArguments = "-i " & Chr(34) & strVideo2 & Chr(34) & " -c copy -bsf:v h264_mp4toannexb -f mpegts -y " & Chr(34) & strProgramDataFolder & "\Videos\temp2.ts" & Chr(34)
         p1 = New Process()
         p1.StartInfo.FileName = "cmd.exe"
         If ShowVideoConversionforDebuggingToolStripMenuItem.Checked = False Then
@@ -447,7 +446,7 @@ Public Class Form1
         ' The concat: protocol reads temp1.ts then temp2.ts as one stream. aac_adtstoasc rewrites
         ' the TS-style AAC headers so the audio fits the MP4 container, and -y overwrites the
         ' fixed merged.mp4.
-        strArguments = "-analyzeduration 15M -i " & Chr(34) & "concat:" & strProgramDataFolder & "\videos\temp1.ts|" & strProgramDataFolder & "\videos\temp2.ts" & Chr(34) & " -c copy -bsf:a aac_adtstoasc -y " & Chr(34) & strProgramDataFolder & "\Videos\merged.mp4"
+        strArguments = "-analyzeduration 15M -i " & Chr(34) & "concat:" & strProgramDataFolder & "\videos\temp1.ts|" & strProgramDataFolder & "\videos\temp2.ts" & Chr(34) & " -c copy -bsf:a aac_adtstoasc -y " & Chr(34) & strProgramDataFolder & "\Videos\merged.mp4" & Chr(34)
         p1 = New Process()
         p1.StartInfo.FileName = "cmd.exe"
         If ShowVideoConversionforDebuggingToolStripMenuItem.Checked = False Then
@@ -477,7 +476,7 @@ Public Class Form1
         Dim iEndTime As Integer = CInt(strStartTime)
         If File.Exists(strOutputFile) Then File.Delete(strOutputFile)
         'ffmpeg -i "FILE.MP4" -ss 20 "TRIMMED.MP4"
-        Dim strArguments As String = "-i " & Chr(34) & strVideoFile & Chr(34) & " -ss " & CStr(iEndTime) & " " & Chr(34) & strOutputFile
+        Dim strArguments As String = "-i " & Chr(34) & strVideoFile & Chr(34) & " -ss " & CStr(iEndTime) & " " & Chr(34) & strOutputFile & Chr(34)
         Dim p1 As Process
         p1 = New Process()
         p1.StartInfo.FileName = "cmd.exe"

@@ -39,3 +39,30 @@ Module TestHelpers
         Return strWindow
     End Function
 End Module
+
+Module MediaHelpers
+    ' A small H.264/AAC mp4 made with Debian's ffmpeg.
+    Function MakeClip(strFile As String, iSeconds As Integer) As String
+        RunTool("ffmpeg", "-v error -y -f lavfi -i testsrc=size=160x120:rate=25 -f lavfi -i sine=sample_rate=44100 -t " & iSeconds & " -c:v libx264 -pix_fmt yuv420p -c:a aac -ac 2 """ & strFile & """")
+        Return strFile
+    End Function
+
+    ' The file's length in seconds and its stream types, e.g. "video,audio".
+    Function Probe(strFile As String) As Tuple(Of Double, String)
+        Dim strDuration As String = RunTool("ffprobe", "-v error -show_entries format=duration -of csv=p=0 """ & strFile & """")
+        Dim strStreams As String = RunTool("ffprobe", "-v error -show_entries stream=codec_type -of csv=p=0 """ & strFile & """")
+        Return Tuple.Create(Double.Parse(strDuration, Globalization.CultureInfo.InvariantCulture), String.Join(",", strStreams.Split({ControlChars.Lf}, StringSplitOptions.RemoveEmptyEntries)))
+    End Function
+
+    Function RunTool(strTool As String, strArguments As String) As String
+        Using p As Process = Process.Start(New ProcessStartInfo(strTool, strArguments) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            Dim strOutput As String = p.StandardOutput.ReadToEnd()
+            p.WaitForExit()
+            Return strOutput.Trim()
+        End Using
+    End Function
+
+    Function NewFolder(strName As String) As String
+        Return Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), strName & "-" & Guid.NewGuid().ToString())).FullName
+    End Function
+End Module
