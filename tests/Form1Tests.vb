@@ -42,7 +42,7 @@ Public Class Form1Tests
     <InlineData(True, False, True)>
     <InlineData(False, True, False)>
     Public Sub AdBannersShowAndLayOut(blnBottom As Boolean, blnLeft As Boolean, blnRight As Boolean)
-        Environment.CurrentDirectory = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "vd-ads-" & Guid.NewGuid().ToString())).FullName
+        Environment.CurrentDirectory = NewFolder("vd-ads")
         Using w As New Resources.ResXResourceWriter("resources.resx")
             w.AddResource("txtName", "Ads")
             w.AddResource("txtCompanyName", "Company Name")
@@ -74,7 +74,7 @@ Public Class Form1Tests
 
     <Fact>
     Public Sub FileExitClosesAndSavesSettings()
-        Dim strData As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "vd-data-" & Guid.NewGuid().ToString())).FullName
+        Dim strData As String = NewFolder("vd-data")
         Using p As Process = StartApp(AppDomain.CurrentDomain.BaseDirectory, strData)
             Dim strWindow As String = WaitForWindow("Video Duplicator")
             Xdotool("mousemove --window " & strWindow & " 20 12 click 1")
@@ -89,7 +89,7 @@ Public Class Form1Tests
 
     <Fact>
     Public Sub MissingResourcesShowsMessageAndEndsProgram()
-        Dim strEmpty As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "vd-empty-" & Guid.NewGuid().ToString())).FullName
+        Dim strEmpty As String = NewFolder("vd-empty")
         Using p As Process = StartApp(strEmpty, strEmpty)
             Dim strWindow As String = WaitForWindow("Error")
             Assert.False(p.HasExited)

@@ -26,11 +26,7 @@ Module TestHelpers
     End Function
 
     Function Xdotool(strArguments As String) As String
-        Using p As Process = Process.Start(New ProcessStartInfo("timeout", "60 xdotool " & strArguments) With {.UseShellExecute = False, .RedirectStandardOutput = True})
-            Dim strOutput As String = p.StandardOutput.ReadToEnd()
-            p.WaitForExit()
-            Return strOutput.Trim()
-        End Using
+        Return RunTool("timeout", "60 xdotool " & strArguments)
     End Function
 
     Function WaitForWindow(strTitle As String) As String
