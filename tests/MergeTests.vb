@@ -61,8 +61,9 @@ Public Class MergeTests
         Assert.Equal({"The videos were merged successfully."}, strMessages)
         Assert.Equal({"Two.mp4", "one (2).mp4", "one.mp4"}, Directory.GetFiles(strOut).Select(AddressOf Path.GetFileName).OrderBy(Function(s) s, StringComparer.Ordinal))
         Assert.InRange(Probe(Path.Combine(strOut, "one (2).mp4")).Item1, 3.7, 4.3)
-        Assert.InRange(Probe(Path.Combine(strOut, "Two.mp4")).Item1, 2.7, 3.3)
-        Assert.Equal("video,audio", Probe(Path.Combine(strOut, "Two.mp4")).Item2)
+        Dim two As Tuple(Of Double, String) = Probe(Path.Combine(strOut, "Two.mp4"))
+        Assert.InRange(two.Item1, 2.7, 3.3)
+        Assert.Equal("video,audio", two.Item2)
         f.Hide()
     End Sub
 
