@@ -11,9 +11,9 @@ Public Class Form1
     End Sub
 
     Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        ' CommonApplicationData is shared by all users of the machine, so the extracted tools and
-        ' temp videos are shared too.
-        strProgramDataFolder = Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) & "\Video Duplicator"
+        ' LocalApplicationData is the user's own, so each user extracts the tools and keeps temp
+        ' videos where no other user's files are in the way.
+        strProgramDataFolder = Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData) & "\Video Duplicator"
 
         If Not Directory.Exists(strProgramDataFolder) Then Directory.CreateDirectory(strProgramDataFolder)
         If Not Directory.Exists(strProgramDataFolder & "\Videos\") Then Directory.CreateDirectory(strProgramDataFolder & "\Videos\")
@@ -187,6 +187,7 @@ Public Class Form1
             lblMainFolder.Visible = True
             lblMainFile.Text = "Folder containing videos:"
             lblSaveTo.Text = "Save merged videos to this folder:"
+            txtMergedLocation.Text = My.Computer.FileSystem.SpecialDirectories.MyDocuments
         End If
     End Sub
 
@@ -273,7 +274,7 @@ Public Class Form1
                 Dim strTempFile1 As String
 
                 strTempFile1 = CreateBlankVideo(strTrimmedMainVideoFullPath, ShowVideoConversionforDebuggingToolStripMenuItem.Checked)
-                ' The literal "ERROR" is the only failure signal checked here. A trim longer than
+                ' The literal "ERROR" is CreateBlankVideo's only failure signal. A trim longer than
                 ' the video is the likely cause, so the hint is shown only when a trim was
                 ' requested.
                 If strTempFile1 = "ERROR" Then
@@ -290,6 +291,12 @@ Public Class Form1
                 strFile1 = ConcatenateSingleVideo(strFile1, strIntro)
                 strFile2 = strTrimmedMainVideoFullPath
                 strConCatenated = ConcatenateSingleVideo(strFile1, strFile2)
+                If Not File.Exists(strConCatenated) Then
+                    If CInt(txtTrimSecondsMainVideo.Text) > 0 Then MsgBox("Please ensure the 'trim seconds from start' setting is shorter than the main video length and try again.")
+                    btnMergeVideos.Enabled = True
+                    btnMergeVideos.Text = "START"
+                    Exit Sub
+                End If
                 ' When an outro follows, the move is left to that branch so the intro result can
                 ' be fed into it first.
                 If chkAddToEnd.Checked = False Then
@@ -320,6 +327,9 @@ Public Class Form1
                 If File.Exists(strEndDestinationFile) Then File.Delete(strEndDestinationFile)
                 File.Move(strConCatenated, strEndDestinationFile)
             End If
+            ' With neither intro nor outro the (trimmed) main video is the result. It is copied, as
+            ' without a trim it is the user's own file.
+            If chkAddToStart.Checked = False And chkAddToEnd.Checked = False Then File.Copy(strConCatenated, txtMergedLocation.Text, True)
             '_______________________________________
 
         ElseIf radIntroOutroFolder.Checked Then

@@ -1,5 +1,5 @@
 Module Module1
-    ' Set in Form1_Load to CommonApplicationData\Video Duplicator, which holds the extracted
+    ' Set in Form1_Load to LocalApplicationData\Video Duplicator, which holds the extracted
     ' ffmpeg.exe, black.jpg and blank.wav and the Videos folder for temp files.
     Public strProgramDataFolder As String
 

@@ -74,17 +74,20 @@ Public Class Form1Tests
 
     <Fact>
     Public Sub FileExitClosesAndSavesSettings()
-        Dim strData As String = NewFolder("vd-data")
-        Using p As Process = StartApp(AppDomain.CurrentDomain.BaseDirectory, strData)
-            Dim strWindow As String = WaitForWindow("Video Duplicator")
-            Xdotool("mousemove --window " & strWindow & " 20 12 click 1")
-            Threading.Thread.Sleep(1000)
-            Xdotool("mousemove --window " & strWindow & " 60 37 click 1")
-            Assert.True(p.WaitForExit(30000))
-        End Using
-        Dim strConfig As String = File.ReadAllText(Directory.GetFiles(strData, "user.config", SearchOption.AllDirectories).Single())
-        Assert.Matches("name=""radIntroOutroFile"" serializeAs=""String"">\s*<value>True</value>", strConfig)
-        Assert.Matches("name=""txtTrimSecondsMainVideo"" serializeAs=""String"">\s*<value>0</value>", strConfig)
+        ' The second start is another user's, after the first has unpacked the tools.
+        For Each strUser As String In {Nothing, "65534"}
+            Dim strData As String = NewFolder("vd-data")
+            Using p As Process = StartApp(AppDomain.CurrentDomain.BaseDirectory, strData, strUser)
+                Dim strWindow As String = WaitForWindow("Video Duplicator")
+                Xdotool("mousemove --window " & strWindow & " 20 12 click 1")
+                Threading.Thread.Sleep(1000)
+                Xdotool("mousemove --window " & strWindow & " 60 37 click 1")
+                Assert.True(p.WaitForExit(30000))
+            End Using
+            Dim strConfig As String = File.ReadAllText(Directory.GetFiles(strData, "user.config", SearchOption.AllDirectories).Single())
+            Assert.Matches("name=""radIntroOutroFile"" serializeAs=""String"">\s*<value>True</value>", strConfig)
+            Assert.Matches("name=""txtTrimSecondsMainVideo"" serializeAs=""String"">\s*<value>0</value>", strConfig)
+        Next
     End Sub
 
     <Fact>

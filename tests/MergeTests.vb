@@ -37,6 +37,14 @@ Public Class MergeTests
         Assert.InRange(result.Item1, 4.7, 5.3)
         Assert.Equal("video,audio", result.Item2)
         Assert.Equal("START", f.btnMergeVideos.Text)
+
+        ' A trim alone still writes the trimmed main video to the chosen location.
+        strMessages.Clear()
+        f.chkAddToStart.Checked = False
+        f.chkAddToEnd.Checked = False
+        ClickStart()
+        Assert.Equal({"The videos were merged successfully."}, strMessages)
+        Assert.InRange(Probe(f.txtMergedLocation.Text).Item1, 1.7, 2.3)
         f.Hide()
     End Sub
 
@@ -49,6 +57,8 @@ Public Class MergeTests
         File.WriteAllText(Path.Combine(strIn, "notes.txt"), "not a video")
         File.WriteAllText(Path.Combine(strOut, "one.mp4"), "taken")
         f.radIntroOutroFolder.Checked = True
+        ' The file mode's default save location gives way to a folder.
+        Assert.True(Directory.Exists(f.txtMergedLocation.Text))
         f.txtMainFolder.Text = strIn
         f.chkAddToStart.Checked = True
         f.txtAddFileToStart.Text = MakeClip(Path.Combine(strClips, "intro.mp4"), 1)

@@ -17,8 +17,18 @@ Module TestHelpers
     End Sub
 
     ' Starts the built program as a user does, from strFolder, keeping its settings under strData.
-    Function StartApp(strFolder As String, strData As String) As Process
+    ' Another user (strUser, an id) starts a copy in strData, with a copy of the display's key.
+    Function StartApp(strFolder As String, strData As String, Optional strUser As String = Nothing) As Process
         Dim info As New ProcessStartInfo("mono", Chr(34) & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "VideoDuplicator.exe") & Chr(34))
+        If strUser IsNot Nothing Then
+            For Each strFile As String In Directory.GetFiles(AppDomain.CurrentDomain.BaseDirectory).Append(Environment.GetEnvironmentVariable("XAUTHORITY"))
+                File.Copy(strFile, Path.Combine(strData, Path.GetFileName(strFile)))
+            Next
+            RunTool("chown", "-R " & strUser & " " & strData)
+            info = New ProcessStartInfo("setpriv", "--reuid=" & strUser & " --regid=" & strUser & " --clear-groups mono " & Chr(34) & Path.Combine(strData, "VideoDuplicator.exe") & Chr(34))
+            info.EnvironmentVariables("XAUTHORITY") = Path.Combine(strData, "Xauthority")
+            strFolder = strData
+        End If
         info.UseShellExecute = False
         info.WorkingDirectory = strFolder
         info.EnvironmentVariables("XDG_DATA_HOME") = strData
