@@ -483,10 +483,10 @@ Public Class Form1
 
         ' CInt rounds to the nearest even number on a tie, so "2.5" trims 2 seconds and "3.5"
         ' trims 4.
-        Dim iEndTime As Integer = CInt(strStartTime)
+        Dim iStartTime As Integer = CInt(strStartTime)
         If File.Exists(strOutputFile) Then File.Delete(strOutputFile)
         'ffmpeg -i "FILE.MP4" -ss 20 "TRIMMED.MP4"
-        Dim strArguments As String = "-i " & Chr(34) & strVideoFile & Chr(34) & " -ss " & CStr(iEndTime) & " " & Chr(34) & strOutputFile & Chr(34)
+        Dim strArguments As String = "-i " & Chr(34) & strVideoFile & Chr(34) & " -ss " & CStr(iStartTime) & " " & Chr(34) & strOutputFile & Chr(34)
         Dim p1 As Process
         p1 = New Process()
         p1.StartInfo.FileName = "cmd.exe"
