@@ -256,7 +256,6 @@ Public Class Form1
             Dim strConCatenated As String
 
             Dim strFile1 As String
-            Dim strFile2 As String
             Dim strStartDestinationFile As String
             Dim strEndDestinationFile As String
             Dim strTrimmedMainVideoFullPath As String
@@ -271,26 +270,22 @@ Public Class Form1
             strConCatenated = strTrimmedMainVideoFullPath
 
             If chkAddToStart.Checked Then
-                Dim strTempFile1 As String
-
-                strTempFile1 = CreateBlankVideo(strTrimmedMainVideoFullPath, ShowVideoConversionforDebuggingToolStripMenuItem.Checked)
+                strFile1 = CreateBlankVideo(strTrimmedMainVideoFullPath, ShowVideoConversionforDebuggingToolStripMenuItem.Checked)
                 ' The literal "ERROR" is CreateBlankVideo's only failure signal. A trim longer than
                 ' the video is the likely cause, so the hint is shown only when a trim was
                 ' requested.
-                If strTempFile1 = "ERROR" Then
+                If strFile1 = "ERROR" Then
                     If CInt(txtTrimSecondsMainVideo.Text) > 0 Then MsgBox("Please ensure the 'trim seconds from start' setting is shorter than the main video length and try again.")
                     btnMergeVideos.Enabled = True
                     btnMergeVideos.Text = "START"
                     Exit Sub
                 End If
-                strFile1 = strTempFile1
 
                 ' The intro is appended after the clip from CreateBlankVideo, and the main video
                 ' follows in the next call. The final order is that clip, then the intro, then the
                 ' main video.
                 strFile1 = ConcatenateSingleVideo(strFile1, strIntro)
-                strFile2 = strTrimmedMainVideoFullPath
-                strConCatenated = ConcatenateSingleVideo(strFile1, strFile2)
+                strConCatenated = ConcatenateSingleVideo(strFile1, strTrimmedMainVideoFullPath)
                 If Not File.Exists(strConCatenated) Then
                     If CInt(txtTrimSecondsMainVideo.Text) > 0 Then MsgBox("Please ensure the 'trim seconds from start' setting is shorter than the main video length and try again.")
                     btnMergeVideos.Enabled = True
@@ -310,12 +305,11 @@ Public Class Form1
 
             'ADD ADW TO END OF MERGEDVIDEO
             If chkAddToEnd.Checked Then
-                strFile2 = strOutro
                 strFile1 = strTrimmedMainVideoFullPath
                 ' With both boxes ticked, the outro is appended to the intro+main result rather
                 ' than to the bare main video.
                 If chkAddToStart.Checked Then strFile1 = strConCatenated
-                strConCatenated = ConcatenateSingleVideo(strFile1, strFile2)
+                strConCatenated = ConcatenateSingleVideo(strFile1, strOutro)
                 If Not File.Exists(strConCatenated) Then
                     If CInt(txtTrimSecondsMainVideo.Text) > 0 Then MsgBox("Please ensure the 'trim seconds from start' setting is shorter than the main video length and try again.")
                     btnMergeVideos.Enabled = True
@@ -346,8 +340,6 @@ Public Class Form1
                 btnMergeVideos.Text = "MERGING " & CStr(iCount + 1) & "/" & CStr(strFiles.Count) & "..."
                 If IsValidVideo(strFiles(iCount)) Then
                     Dim strConCatenated As String
-                    Dim strFile1 As String
-                    Dim strFile2 As String
                     Dim strEndDestinationFile As String
                     Dim strTrimmedMainVideoFullPath As String
 
@@ -360,9 +352,7 @@ Public Class Form1
                     End If
 
                     If chkAddToStart.Checked Then
-                        strFile1 = strIntro
-                        strFile2 = strTrimmedMainVideoFullPath
-                        strConCatenated = ConcatenateSingleVideo(strFile1, strFile2)
+                        strConCatenated = ConcatenateSingleVideo(strIntro, strTrimmedMainVideoFullPath)
                         If Not File.Exists(strConCatenated) Then
                             If CInt(txtTrimSecondsMainVideo.Text) > 0 Then MsgBox("Please ensure the 'trim seconds from start' setting is shorter than the main video length and try again.")
                             btnMergeVideos.Enabled = True
@@ -375,9 +365,7 @@ Public Class Form1
 
                     'ADD ADW TO END OF MERGEDVIDEO
                     If chkAddToEnd.Checked Then
-                        strFile1 = strTrimmedMainVideoFullPath
-                        strFile2 = strOutro
-                        strConCatenated = ConcatenateSingleVideo(strConCatenated, strFile2)
+                        strConCatenated = ConcatenateSingleVideo(strConCatenated, strOutro)
                         If Not File.Exists(strConCatenated) Then
                             If CInt(txtTrimSecondsMainVideo.Text) > 0 Then MsgBox("Please ensure the 'trim seconds from start' setting is shorter than the main video length and try again.")
                             btnMergeVideos.Enabled = True
